@@ -165,15 +165,15 @@ Public Module Ui
     End Function
 
     ''' <summary>
-    ''' Starts a Debian server of python3 on a free port of 127.0.0.1 and waits until it listens;
-    ''' {0} in args is the port. What it prints is gathered in printed.
+    ''' Starts a server (Debian's python3 by default) on a free port of 127.0.0.1 and waits until
+    ''' it listens; {0} in args is the port. What it prints is gathered in printed.
     ''' </summary>
-    Public Function StartServer(ByVal args As String, ByRef port As Integer, ByVal printed As Text.StringBuilder) As Process
+    Public Function StartServer(ByVal args As String, ByRef port As Integer, ByVal printed As Text.StringBuilder, Optional ByVal program As String = "/usr/bin/python3") As Process
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         l.Start()
         port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
         l.Stop()
-        Dim psi As New ProcessStartInfo("/usr/bin/python3", "-u " & String.Format(args, port))
+        Dim psi As New ProcessStartInfo(program, String.Format(args, port))
         psi.UseShellExecute = False
         psi.RedirectStandardOutput = True
         psi.RedirectStandardError = True
