@@ -20,11 +20,12 @@ Public Class FmImgSetting
             Dim savems As Integer = FmMain.S_minsamplingkoko(i)
             Try
                 ' CInt rounds text such as "0.4" to 0, which the check below rejects. On bad input
-                ' the box shows the previous interval again.
+                ' the box shows the previous interval again, and the cell keeps it.
                 FmMain.S_minsamplingkoko(i) = CInt(TBSec.Text)
                 If FmMain.S_minsamplingkoko(i) < 1 Then
                     MsgBox("更新間隔は、正数を指定してください。", MsgBoxStyle.Exclamation, "エラー")
                     TBSec.Text = savems.ToString
+                    FmMain.S_minsamplingkoko(i) = savems
                     Exit Sub
                 End If
             Catch ex As System.InvalidCastException

@@ -608,7 +608,7 @@ Public Class FmMain
             PHDmulti(i).Controls.Add(PHDLbl1(i))                    'サイトヘッダの初期化
 
             PHDLbl2(i) = New Label                                  'サイトヘッダ内部のサイト名
-            If i >= urls.Length Or IsNothing(urls(i)) Then             'URLがなければ
+            If i >= urls.Length Or urls(i) = "" Then             'URLがなければ
                 PHDLbl2(i).Text = "URL未設定"                           'テキストを表示
             Else
                 PHDLbl2(i).Text = urls(i)                           'テキストを表示

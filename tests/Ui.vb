@@ -37,6 +37,7 @@ Public Module Ui
     Private Sub StartUiThread()
         Dim ready As New Threading.ManualResetEvent(False)
         Dim t As New Threading.Thread(Sub()
+                                AwayPointer()
                                 host = New Control()
                                 Dim h As IntPtr = host.Handle
                                 poll = New Timer With {.Interval = 50}
@@ -61,10 +62,22 @@ Public Module Ui
     End Sub
 
     ''' <summary>
+    ''' Puts the pointer in the screen's corner, off every form: under Mono a cell that the pointer
+    ''' enters recreates its window, which leaves and enters again without end.
+    ''' </summary>
+    Public Sub AwayPointer()
+        Cursor.Position = New Point(Screen.PrimaryScreen.Bounds.Right - 1, Screen.PrimaryScreen.Bounds.Bottom - 1)
+    End Sub
+
+    ''' <summary>
     ''' The next modal form of the type named gets act (a message box is "MessageBoxForm"). Works
     ''' on the thread that calls it, so a child process uses it too.
     ''' </summary>
     Public Sub Answer(ByVal typeName As String, ByVal act As Action(Of Form))
+        If host IsNot Nothing AndAlso host.InvokeRequired Then
+            host.Invoke(New MethodInvoker(Sub() Answer(typeName, act)))
+            Return
+        End If
         answers.Enqueue(New KeyValuePair(Of String, Action(Of Form))(typeName, act))
         If poll Is Nothing Then
             poll = New Timer With {.Interval = 50}
