@@ -16,6 +16,18 @@ Public Class StartTests
                 Assert.Equal("VellaLix", f.Text)
                 Assert.False(f.P_SwOk)
                 Assert.Equal(2, f.P_Edition)
+                Assert.False(f.バナー広告の消去BToolStripMenuItem.Available)
+                Assert.True(f.PBanner.Visible)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AutoUpdateResumesWhenItWasOnAtTheLastExit()
+        Dim f As FmMain = Start(Sub() VellaLix.My.Settings.SAMPLING = True)
+        Run(Sub()
+                Assert.True(f.P_Sampling And f.サンプリングToolStripMenuItem.Checked)
+                Assert.True(f.Ptimer.Take(6).All(Function(t) t.Enabled And t.Interval = 3600000))
+                Assert.Contains("自動更新中", f.Text)
             End Sub)
     End Sub
 

@@ -142,6 +142,7 @@ Public Module Ui
         For Each t As Timer In f.Ptimer.Where(Function(x) x IsNot Nothing)
             t.Enabled = False
         Next
+        VellaLix.My.Settings.SAMPLING = False
         f.P_CloseNormal = True
     End Sub
 
