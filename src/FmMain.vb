@@ -669,6 +669,7 @@ Public Class FmMain
             Ptooltip(i) = New ToolTip                               'ツールチップの作成
 
             AddHandler PbMulti(i).MouseDown, AddressOf PbMulti_MouseDown      'Pb用マウスミドル
+            AddHandler PbMulti(i).MouseUp, AddressOf PbMulti_MouseUp          'Pb用マウスミドル
             AddHandler PbMulti(i).MouseDoubleClick, AddressOf PbMulti_MouseDoubleClick      'Pb用マウスミドル
             AddHandler PbMulti(i).MouseEnter, AddressOf PbMulti_MouseEnter    'Pb用マウスミドル
             AddHandler PbMulti(i).MouseLeave, AddressOf PbMulti_MouseLeave    'Pb用マウスミドル
