@@ -83,12 +83,7 @@ Public Class SettingTests
 
     <Fact>
     Public Sub EditionZeroCannotTurnImageSavingOn()
-        Dim f As FmMain = Start(Sub()
-                                    Using key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\FP\VellaLix")
-                                        key.SetValue("StartDate", "2020/01/01")
-                                        key.SetValue("Boot", "2020/01/01 00:00:00")
-                                    End Using
-                                End Sub)
+        Dim f As FmMain = Start(Sub() SetTrial(Today.AddYears(-2), Today))
         Dim enabled As Boolean = True
         OpenSetting(f, Sub(s)
                            enabled = s.CbImgSave.Enabled Or s.CbMailUse.Enabled Or s.CbFtpUse.Enabled

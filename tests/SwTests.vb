@@ -2,14 +2,6 @@ Imports Microsoft.Win32
 
 ''' <summary>Sw's licence and trial checks, as FmMain_Load and FmSwReg run them.</summary>
 Public Class SwTests
-    Private Shared Sub SetTrial(ByVal start As Date, ByVal last As Date)
-        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\FP\VellaLix")
-            key.SetValue("StartDate", start.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture))
-            key.SetValue("LastDate", last.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture))
-            key.SetValue("Boot", "2025/01/01 00:00:00")
-        End Using
-    End Sub
-
     ''' <summary>An expired trial or a clock turned back gives edition 0 with no notice.</summary>
     <Theory>
     <InlineData(-367, 0)>

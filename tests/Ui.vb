@@ -40,9 +40,7 @@ Public Module Ui
                                 AwayPointer()
                                 host = New Control()
                                 Dim h As IntPtr = host.Handle
-                                poll = New Timer With {.Interval = 50}
-                                AddHandler poll.Tick, AddressOf Poll_Tick
-                                poll.Start()
+                                StartPoll()
                                 ready.Set()
                                 Application.Run()
                             End Sub)
@@ -79,11 +77,13 @@ Public Module Ui
             Return
         End If
         answers.Enqueue(New KeyValuePair(Of String, Action(Of Form))(typeName, act))
-        If poll Is Nothing Then
-            poll = New Timer With {.Interval = 50}
-            AddHandler poll.Tick, AddressOf Poll_Tick
-            poll.Start()
-        End If
+        If poll Is Nothing Then StartPoll()
+    End Sub
+
+    Private Sub StartPoll()
+        poll = New Timer With {.Interval = 50}
+        AddHandler poll.Tick, AddressOf Poll_Tick
+        poll.Start()
     End Sub
 
     Public Sub AnswerBox(ByVal result As DialogResult)
@@ -131,6 +131,15 @@ Public Module Ui
             End Sub)
         Return f
     End Function
+
+    ''' <summary>Stores a trial that started on start and was last run on last.</summary>
+    Public Sub SetTrial(ByVal start As Date, ByVal last As Date)
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\FP\VellaLix")
+            key.SetValue("StartDate", start.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture))
+            key.SetValue("LastDate", last.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture))
+            key.SetValue("Boot", "2025/01/01 00:00:00")
+        End Using
+    End Sub
 
     ''' <summary>
     ''' Lets FmMain close without ending the test run (FormClosed ends the process unless
