@@ -1309,15 +1309,22 @@ Public Class FmMain
 
         PHDmulti(i).BackColor = Color.Red
         Pmulti(i).BorderStyle = BorderStyle.Fixed3D
+        PHDLbl2(i).BringToFront()
+        PHDLbl3(i).BringToFront()
 
     End Sub
 
     Private Sub PbMulti_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim i As Integer
         i = CType(sender, PictureBox).Tag
+        ' Mono recreates the cell's window when its border changes, and raises MouseLeave for the
+        ' old one while the pointer is still on the cell. A leave to the cell menu is a real one.
+        If PbMulti(i).ClientRectangle.Contains(PbMulti(i).PointToClient(Cursor.Position)) And Not CMSImage.Visible Then Exit Sub
 
         PHDmulti(i).BackColor = Color.FromArgb(64, 64, 64)
         Pmulti(i).BorderStyle = BorderStyle.FixedSingle
+        PHDLbl2(i).BringToFront()
+        PHDLbl3(i).BringToFront()
 
     End Sub
 

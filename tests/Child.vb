@@ -7,7 +7,6 @@
 Public Module Child
     <STAThread()>
     Public Sub Main(ByVal args() As String)
-        AwayPointer()
         VellaLix.My.Settings.NODISP_NOTE = True
         Dim f As FmMain = VellaLix.My.MyProject.Forms.FmMain
         Dim names() As String = args(0).Split("."c)

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>The jobs of the main window (J05, J09 to J11, J13, J16 to J18, J23, J25, J27, J28).</summary>
+''' <summary>The jobs of the main window (J05, J09 to J11, J13, J16 to J18, the cells' hover, J23, J25, J27, J28).</summary>
 Public Class MainWindowTests
     Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
@@ -128,6 +128,24 @@ Public Class MainWindowTests
         Assert.Equal({"CH006", "MINE"}, {f.dirs(4), f.dirs(5)})
         Assert.Equal({1, 3}, {f.S_minsamplingkoko(4), f.S_minsamplingkoko(5)})
         Assert.Equal("http://www.yahoo.co.jp/", f.PHDLbl2(5).Text)
+    End Sub
+
+    ''' <summary>A cell under a resting pointer keeps its window: Mono recreates it for each border.</summary>
+    <Fact>
+    Public Sub PointerOnACellMarksItOnceAndLeavingUnmarksIt()
+        Dim f As FmMain = Start()
+        Dim h As IntPtr
+        Run(Sub() Cursor.Position = f.PbMulti(0).PointToScreen(New Point(20, 20)))
+        Threading.Thread.Sleep(1000)
+        Run(Sub() h = f.Pmulti(0).Handle)
+        Threading.Thread.Sleep(500)
+        Run(Sub()
+                Assert.Equal(h, f.Pmulti(0).Handle)
+                Assert.Equal({Color.Red, BorderStyle.Fixed3D}, {f.PHDmulti(0).BackColor, f.Pmulti(0).BorderStyle})
+                Cursor.Position = Point.Empty
+            End Sub)
+        Threading.Thread.Sleep(500)
+        Run(Sub() Assert.Equal(BorderStyle.FixedSingle, f.Pmulti(0).BorderStyle))
     End Sub
 
     <Fact>

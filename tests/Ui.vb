@@ -37,7 +37,6 @@ Public Module Ui
     Private Sub StartUiThread()
         Dim ready As New Threading.ManualResetEvent(False)
         Dim t As New Threading.Thread(Sub()
-                                AwayPointer()
                                 host = New Control()
                                 Dim h As IntPtr = host.Handle
                                 StartPoll()
@@ -57,14 +56,6 @@ Public Module Ui
                                                                                            End Sub))
                                                              t.Join(5000)
                                                          End Sub
-    End Sub
-
-    ''' <summary>
-    ''' Puts the pointer in the screen's corner, off every form: under Mono a cell that the pointer
-    ''' enters recreates its window, which leaves and enters again without end.
-    ''' </summary>
-    Public Sub AwayPointer()
-        Cursor.Position = New Point(Screen.PrimaryScreen.Bounds.Right - 1, Screen.PrimaryScreen.Bounds.Bottom - 1)
     End Sub
 
     ''' <summary>
