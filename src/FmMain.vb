@@ -1306,6 +1306,7 @@ Public Class FmMain
     Private Sub PbMulti_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim i As Integer
         i = CType(sender, PictureBox).Tag
+        If CMSImage.Visible Then Exit Sub
 
         PHDmulti(i).BackColor = Color.Red
         Pmulti(i).BorderStyle = BorderStyle.Fixed3D
@@ -1318,7 +1319,8 @@ Public Class FmMain
         Dim i As Integer
         i = CType(sender, PictureBox).Tag
         ' Mono recreates the cell's window when its border changes, and raises MouseLeave for the
-        ' old one while the pointer is still on the cell. A leave to the cell menu is a real one.
+        ' old one while the pointer is still on the cell. A leave to the cell menu is a real one,
+        ' and MouseEnter waits until the menu closes.
         If PbMulti(i).ClientRectangle.Contains(PbMulti(i).PointToClient(Cursor.Position)) And Not CMSImage.Visible Then Exit Sub
 
         PHDmulti(i).BackColor = Color.FromArgb(64, 64, 64)

@@ -148,6 +148,25 @@ Public Class MainWindowTests
         Run(Sub() Assert.Equal(BorderStyle.FixedSingle, f.Pmulti(0).BorderStyle))
     End Sub
 
+    ''' <summary>While the cell menu is open, the pointer on its cell beside it doesn't mark the cell.</summary>
+    <Fact>
+    Public Sub PointerBesideAnOpenCellMenuLeavesTheCellAlone()
+        Dim f As FmMain = Start()
+        Dim h As IntPtr
+        Run(Sub()
+                Cursor.Position = f.PbMulti(0).PointToScreen(New Point(20, 20))
+                f.CMSImage.Show(f.PbMulti(0), New Point(60, 60))
+            End Sub)
+        Threading.Thread.Sleep(1000)
+        Run(Sub() h = f.Pmulti(0).Handle)
+        Threading.Thread.Sleep(500)
+        Run(Sub()
+                Assert.Equal(h, f.Pmulti(0).Handle)
+                Assert.Equal(BorderStyle.FixedSingle, f.Pmulti(0).BorderStyle)
+                f.CMSImage.Close()
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub DeletingASiteAsksThenSavesAndRebuilds()
         Dim f As FmMain = Start()
