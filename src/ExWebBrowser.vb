@@ -114,6 +114,7 @@ Class ExWebBrowser
 
         Finally
             If Not (gm Is Nothing) Then gm.Dispose()
+            If Not (bmp Is Nothing) Then bmp.Dispose()
         End Try
 
     End Sub
@@ -164,6 +165,7 @@ Class ExWebBrowser
             gm.DrawImage(bmp, 0, 0, Bitmap.Width, Bitmap.Height)
         Finally
             If Not (gm Is Nothing) Then gm.Dispose()
+            If Not (bmp Is Nothing) Then bmp.Dispose()
         End Try
 
     End Sub

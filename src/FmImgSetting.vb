@@ -28,7 +28,7 @@ Public Class FmImgSetting
                     FmMain.S_minsamplingkoko(i) = savems
                     Exit Sub
                 End If
-            Catch ex As System.InvalidCastException
+            Catch ex As System.Exception
                 MsgBox("値が正しくありません。" + vbCrLf + ex.Message, MsgBoxStyle.Exclamation)
                 TBSec.Text = savems.ToString
                 Exit Sub

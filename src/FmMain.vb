@@ -305,6 +305,11 @@ Public Class FmMain
 
         '全クリア
         PBase.Controls.Clear()
+        ' The cells are made anew below, so the old cells' timers and browsers are released here.
+        For i = 0 To PBMaxCount
+            If Not IsNothing(Ptimer(i)) Then Ptimer(i).Dispose()
+            If Not IsNothing(WbMain(i)) Then WbMain(i).Dispose()
+        Next
 
         ' A column count below 1 means the settings are unusable, so every setting goes back to
         ' its default.
@@ -341,7 +346,7 @@ Public Class FmMain
             imgwidth = My.Settings.Item("IMGWIDTH")
         End If
         If IsNothing(My.Settings.Item("IMGHEIGHT")) Then
-            imgheight = CWBHEIGHT
+            imgheight = CIMGHEIGHT
         Else
             imgheight = My.Settings.Item("IMGHEIGHT")
         End If
@@ -666,6 +671,11 @@ Public Class FmMain
             Ptimer(i).Tag = i
             ' All per-cell timers share one handler, and the cell index travels in Tag.
             AddHandler Ptimer(i).Tick, AddressOf TmSampling_Tick
+            ' While auto-updating, the new cell's timer runs on at the cell's interval.
+            If P_Sampling Then
+                Ptimer(i).Interval = IIf(S_samplingkoko(i), S_minsamplingkoko(i), minsampling) * CMINSAMPLING * 1000
+                Ptimer(i).Enabled = True
+            End If
             Ptooltip(i) = New ToolTip                               'ツールチップの作成
 
             AddHandler PbMulti(i).MouseDown, AddressOf PbMulti_MouseDown      'Pb用マウスミドル
@@ -808,12 +818,16 @@ Public Class FmMain
         Dim savedoc As String
 
         '全てのフレーム内イメージが読み込まれた時だけイメージ保存
-        If wb.ReadyState <> WebBrowserReadyState.Complete Then Exit Sub
+        If wb.ReadyState <> WebBrowserReadyState.Complete Then
+            captureBmp.Dispose()
+            Exit Sub
+        End If
 
         ' Each frame raises its own completion. Only the completion for the browser's own URL goes
         ' on to capture.
         If e.Url <> CType(sender, System.Windows.Forms.WebBrowser).Url Then
             PHDLbl3(idx).Text = ""
+            captureBmp.Dispose()
             Exit Sub
         End If
 
@@ -825,6 +839,7 @@ Public Class FmMain
 
         ' The thumbnail is drawn at the display size, not at the capture size.
         wb.DrawToBitmap(captureBmp)                                     'ブラウザをビットマップに描画
+        If Not IsNothing(PbMulti(idx).Image) Then PbMulti(idx).Image.Dispose()
         PbMulti(idx).Image = captureBmp
         PHDLbl1(idx).Text = "CH" + (idx + 1).ToString + "  - "
         PHDLbl4(idx).Text = "CK-" + dtt.ToString("HH:mm:ss")
@@ -872,6 +887,7 @@ Public Class FmMain
             ElseIf imgformat = "MBMP" Then
                 savebmp.Save(savepath, System.Drawing.Imaging.ImageFormat.MemoryBmp)
             End If
+            savebmp.Dispose()
 
             System.IO.Directory.CreateDirectory(doccommon + "\" + dirs(idx))
             savedoc = doccommon + "\" + dirs(idx) + "\" + dirs(idx) + "_" + dtt.ToString("yyyyMMddHHmmss") + ".html"
@@ -1046,8 +1062,10 @@ Public Class FmMain
         Dim wh As Double
         Dim ratio As Double
 
-        ' An unchanged size means the window was only moved, so no relayout is needed.
+        ' An unchanged size since ResizeBegin means the window was only moved, so no relayout is
+        ' needed. The saved width is cleared, so that the next ReDraw still lays out.
         If p_width = Me.Width And p_height = Me.Height Then
+            p_width = 0
             Exit Sub
         End If
 
@@ -1523,7 +1541,7 @@ Public Class FmMain
             If P_Sampling Then
                 Ptimer(i).Tag = i.ToString
                 TmSampling_Tick(Ptimer(i), e)
-                If S_samplingkoko(i) Then
+                If FrmImgSetting.CbUpdate.Checked Then
                     Ptimer(i).Interval = S_minsamplingkoko(i) * 1000 * CMINSAMPLING
                 Else
                     Ptimer(i).Interval = minsampling * CMINSAMPLING * 1000
@@ -1617,9 +1635,8 @@ Public Class FmMain
         Dim i As Integer
 
         For i = 0 To urls.Length - 1
-            ' All 257 slots are scanned. The header label check skips slots that have no cell in
-            ' the current grid.
-            If i < urls.Length And Not IsNothing(urls(i)) And Not IsNothing(PHDLbl3(i)) Then
+            ' All 257 slots are scanned. Slots beyond PBCount have no cell in the current grid.
+            If i < PBCount And Not IsNothing(urls(i)) And Not IsNothing(PHDLbl3(i)) Then
                 If urls(i) <> "" Then
                     PHDLbl3(i).Text = "●"                           'テキストを表示
                 End If
@@ -1629,11 +1646,12 @@ Public Class FmMain
                 ' capture.
                 s = PbMulti(i).CreateGraphics
                 s.Clear(Color.Black)
+                s.Dispose()
             End If
         Next
         Application.DoEvents()
         For i = 0 To urls.Length - 1
-            If i < urls.Length And Not IsNothing(urls(i)) And Not IsNothing(PHDLbl3(i)) Then
+            If i < PBCount And Not IsNothing(urls(i)) And Not IsNothing(PHDLbl3(i)) Then
                 WbMain(i).Size = New System.Drawing.Size(S_capsize_width(i), S_capsize_height(i))
                 If urls(i) <> "" Then
                     WbMain(i).Url = New Uri(urls(i))
@@ -1758,6 +1776,8 @@ Public Class FmMain
             Dim stream As IO.Stream = wDownload.OpenRead("http://www.vendor.example/psinp/GetNews.txt")
             Dim sw As New IO.StreamReader(stream)
             Dim whtml As String = sw.ReadToEnd
+            sw.Close()
+            wDownload.Dispose()
             res = whtml
         Catch ex As System.Net.WebException
             res = "? check your network..."

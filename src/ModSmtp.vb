@@ -18,8 +18,9 @@ Module ModSmtp
         End If
 
 
+        Dim msg As MailMessage = Nothing
         Try
-            Dim msg As MailMessage = New MailMessage(sfrom, sto, subject, body)
+            msg = New MailMessage(sfrom, sto, subject, body)
             If cc <> "" Then
                 msg.CC.Add(cc)
             End If
@@ -43,7 +44,8 @@ Module ModSmtp
 
             If user <> "" Then
                 smtp.Credentials = New System.Net.NetworkCredential(user, password)
-                smtp.EnableSsl = False
+                ' The login and the message go only over an encrypted connection (STARTTLS).
+                smtp.EnableSsl = True
                 smtp.Timeout = 120000
             End If
 
@@ -51,6 +53,7 @@ Module ModSmtp
             msg.Dispose()
         Catch e As Exception
             errmsg = e.Message
+            If Not msg Is Nothing Then msg.Dispose()
             Return 1
         End Try
         Return 0

@@ -55,6 +55,7 @@ ByVal address As String, ByVal dir As String, ByVal pasv As Boolean, ByRef errms
             CurrentDirectory = New TKFP.IO.DirectoryInfo(FtpClient, dir)
         Catch ex As Exception
             errmsg = ex.Message
+            FtpClient.Close()
             FtpClient = Nothing
             Return 1
         End Try

@@ -6,7 +6,7 @@ Public Class MainWindowTests
 
     ''' <summary>Raises a control's event as Windows Forms does, through its On method.</summary>
     Private Shared Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod("On" & name, Hidden).Invoke(c, {e})
+        c.GetType().GetMethod("On" & name, Hidden).Invoke(c, {e})
     End Sub
 
     <Fact>
@@ -55,6 +55,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub CellPropertiesStoreUrlIntervalSaveMethodAndCaptureSize()
         Dim f As FmMain = Start()
+        AnswerBox(DialogResult.Yes)
+        Click(f.サンプリングToolStripMenuItem)
         Answer("FmImgSetting", Sub(d)
                                    Dim s As FmImgSetting = d
                                    s.TbUrl.Text = "http://changed.example/"
@@ -70,6 +72,7 @@ Public Class MainWindowTests
         Assert.Equal("http://changed.example/", f.urls(1))
         Assert.True(f.S_samplingkoko(1))
         Assert.Equal(7, f.S_minsamplingkoko(1))
+        Assert.Equal(7 * 60000, f.Ptimer(1).Interval)
         Assert.Equal("TRUE", f.saveattime(1))
         Assert.Equal(2, f.S_pcmobile(1))
         Assert.Equal({640, 480}, {f.S_capsize_width(1), f.S_capsize_height(1)})
@@ -79,6 +82,7 @@ Public Class MainWindowTests
     <Theory>
     <InlineData("0", "更新間隔は、正数を指定してください。")>
     <InlineData("x", "値が正しくありません。")>
+    <InlineData("99999999999", "値が正しくありません。")>
     Public Sub CellPropertiesRejectABadInterval(ByVal typed As String, ByVal message As String)
         Dim f As FmMain = Start()
         Dim shown As String = ""
@@ -180,6 +184,10 @@ Public Class MainWindowTests
     <Fact>
     Public Sub LauncherModeAndHeaderlessCellsHideAndShowAndAreSaved()
         Dim f As FmMain = Start()
+        Run(Sub()
+                Raise(f, "ResizeBegin", EventArgs.Empty)
+                Raise(f, "ResizeEnd", EventArgs.Empty)
+            End Sub)
         Click(f.ランチャーモードLToolStripMenuItem)
         Run(Sub()
                 Assert.False(f.PHeader.Visible Or f.PBanner.Visible Or f.StatusStrip1.Visible Or f.MenuStrip1.Visible)

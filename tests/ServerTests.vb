@@ -65,10 +65,12 @@ Public Class ServerTests
         Assert.Equal("image", IO.File.ReadAllText(Remote("sub/CH001_20261215093000.png")))
     End Sub
 
+    ''' <summary>With a login, nothing goes to a server that offers no encryption.</summary>
     <Theory>
-    <InlineData(True)>
-    <InlineData(False)>
-    Public Sub MailOnChangeReachesTheServerGivenAsHostAndPort(ByVal use As Boolean)
+    <InlineData(True, "")>
+    <InlineData(False, "")>
+    <InlineData(True, "user")>
+    Public Sub MailOnChangeReachesTheServerGivenAsHostAndPort(ByVal use As Boolean, ByVal user As String)
         Dim smtpPrinted As New Text.StringBuilder
         Dim smtpPort As Integer
         Dim smtp As Process = StartServer("-u -m aiosmtpd -n -l 127.0.0.1:{0}", smtpPort, smtpPrinted)
@@ -79,11 +81,13 @@ Public Class ServerTests
             VellaLix.My.Settings.MAILFROM = "watch@example.com"
             VellaLix.My.Settings.MAILTO = "me@example.com"
             VellaLix.My.Settings.MAILSUBJECT = "Changed"
+            VellaLix.My.Settings.MAILUSER = user
+            VellaLix.My.Settings.MAILPASSWORD = "secret"
             f.Ptooltip(0).Tag = "title"
             f.SendMail(img, html, 0)
             Threading.Thread.Sleep(500)
             Dim mail As String = smtpPrinted.ToString
-            If Not use Then
+            If Not use Or user <> "" Then
                 Assert.DoesNotContain("MESSAGE FOLLOWS", mail)
                 Return
             End If

@@ -9,6 +9,9 @@ Public Class SettingTests
     Public Sub TwoByTwoRebuildsTheGridWithFourCells()
         Dim f As FmMain = Start()
         Dim shown As String = ""
+        AnswerBox(DialogResult.Yes)
+        Click(f.サンプリングToolStripMenuItem)
+        Dim old() As Timer = f.Ptimer.Take(6).ToArray()
         OpenSetting(f, Sub(s)
                            shown = s.CBColumns.Text & "x" & s.CBRows.Text & " of " & s.CBColumns.Items.Count
                            s.CBColumns.Text = "2"
@@ -21,6 +24,8 @@ Public Class SettingTests
                 Assert.Equal(4, f.PBase.Controls.OfType(Of Panel).Count)
                 Assert.Equal(2L, VellaLix.My.Settings.COL)
                 Assert.Equal("http://www.tocom.or.jp/jp/souba/gold/index.html", f.PHDLbl2(3).Text)
+                Assert.False(old.Any(Function(t) t.Enabled))
+                Assert.True(f.Ptimer.Take(4).All(Function(t) t.Enabled And t.Interval = 3600000))
             End Sub)
     End Sub
 
