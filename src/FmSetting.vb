@@ -51,7 +51,7 @@ Public Class FmSetting
                 TBSec.Text = FmMain.minsampling.ToString
                 Exit Sub
             End If
-        Catch ex As System.InvalidCastException
+        Catch ex As System.Exception
             MsgBox("値が正しくありません。" + vbCrLf + ex.Message, MsgBoxStyle.Exclamation)
             TBSec.Text = FmMain.minsampling.ToString
             Exit Sub

@@ -69,6 +69,7 @@ Public Class SettingTests
     <Theory>
     <InlineData("0", "更新間隔は、正数を指定してください。")>
     <InlineData("abc", "値が正しくありません。")>
+    <InlineData("99999999999", "値が正しくありません。")>
     Public Sub BadIntervalKeepsTheDialogOpen(ByVal typed As String, ByVal message As String)
         Dim f As FmMain = Start()
         Dim after As String = ""
