@@ -1537,7 +1537,7 @@ Public Class FmMain
         Dim smpstr As String = ""
         Dim OldPcMobile As Integer
         If FrmImgSetting.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            S_minsamplingkoko(i) = CType(FrmImgSetting.TBSec.Text, Integer)
+            If FrmImgSetting.CbUpdate.Checked Then S_minsamplingkoko(i) = CType(FrmImgSetting.TBSec.Text, Integer)
             If P_Sampling Then
                 Ptimer(i).Tag = i.ToString
                 TmSampling_Tick(Ptimer(i), e)

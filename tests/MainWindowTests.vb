@@ -103,6 +103,19 @@ Public Class MainWindowTests
         Assert.Equal(1, f.S_minsamplingkoko(0))
     End Sub
 
+    ''' <summary>With the own interval off, the interval box is not read.</summary>
+    <Fact>
+    Public Sub CellPropertiesLeaveTheIntervalBoxWhenTheOwnIntervalIsOff()
+        Dim f As FmMain = Start()
+        Answer("FmImgSetting", Sub(d)
+                                   Dim s As FmImgSetting = d
+                                   s.TBSec.Text = ""
+                                   s.BtnOk.PerformClick()
+                               End Sub)
+        Click(f.設定SToolStripMenuItem, 0)
+        Assert.Equal(1, f.S_minsamplingkoko(0))
+    End Sub
+
     Private Shared Sub Drop(ByVal f As FmMain, ByVal cell As Integer, ByVal data As DataObject)
         Raise(f.PbMulti(cell), "DragDrop", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
     End Sub
