@@ -13,7 +13,7 @@ Public Class FmMain
     Public Const CWMBWIDTH As Integer = 256             '固定：最低解像度
     Public Const CWMBHEIGHT As Integer = 246            '固定：最低解像度
     Public Const CIMGWIDTH As Integer = 400             '初期値：イメージサイズ幅
-    Public Const CIMGHEIGHT As Integer = 384            '初期値：イメージサイズ幅
+    Public Const CIMGHEIGHT As Integer = 384            '初期値：イメージサイズ高さ
 
     Public Const CWBHEADER As Integer = 24              '初期値：ブラウザ稼動部ヘッダーサイズ
     Public Const CAUTORESIZE As Boolean = True          '初期値：自動割り振りサイズ
@@ -29,11 +29,7 @@ Public Class FmMain
     Public cols As Integer                          '設定：列数
     Public rows As Integer                          '設定：行数
     Public PBCount As Integer = 4                   '設定：同時表示数（列数＊行数）
-    ''' <summary>
-    ''' The value is 256, which equals CMAXCOLS * CMAXROWS, so a 16 x 16 grid fits every per-cell
-    ''' array.
-    ''' </summary>
-    Public PBMaxCount As Integer = CWMBWIDTH        '設定：最大同時表示数（最悪画面これ以上の表示は不能）
+    Public PBMaxCount As Integer = CMAXCOLS * CMAXROWS '設定：最大同時表示数（最悪画面これ以上の表示は不能）
     Public wbwidth As Integer                       '設定：Ｗｅｂブラウザ：幅
     Public wbheight As Integer                      '設定：Ｗｅｂブラウザ：高さ
     Public imgwidth As Integer                      '設定：表示イメージ：幅
@@ -52,15 +48,15 @@ Public Class FmMain
     Private P_PBDrag As New PictureBox              'ドラッグ情報
 
     '-----------メンバへのアクセス用
-    Public urls(256) As String
-    Public dirs(256) As String
-    Public saveattime(256) As String
-    Public S_pcmobile(256) As Integer
-    Public S_capsize_width(256) As Integer
-    Public S_capsize_height(256) As Integer
-    Public S_samplingkoko(256) As Boolean
-    Public S_minsamplingkoko(256) As Integer
-    Public S_SamplingStart(256) As Boolean
+    Public urls(PBMaxCount) As String
+    Public dirs(PBMaxCount) As String
+    Public saveattime(PBMaxCount) As String
+    Public S_pcmobile(PBMaxCount) As Integer
+    Public S_capsize_width(PBMaxCount) As Integer
+    Public S_capsize_height(PBMaxCount) As Integer
+    Public S_samplingkoko(PBMaxCount) As Boolean
+    Public S_minsamplingkoko(PBMaxCount) As Integer
+    Public S_SamplingStart(PBMaxCount) As Boolean
 
     Private offset_left As Integer = 3      '外枠からのオフセット（左）
     Private offset_top As Integer = 3       '外枠からのオフセット（上）
@@ -73,9 +69,9 @@ Public Class FmMain
     Public PHDmulti(PBMaxCount) As Panel                'ヘッダパネル情報
     Public PHDLbl1(PBMaxCount) As Label                 'ヘッダパネル内ラベル１（CH）
     Public PHDLbl2(PBMaxCount) As Label                 'ヘッダパネル内ラベル２（・・・）
-    Public PHDLbl3(PBMaxCount) As Label                 'ヘッダパネル内ラベル２（●）
-    Public PHDLbl4(PBMaxCount) As Label                 'ヘッダパネル内ラベル３（ＣＫ）
-    Public PHDLbl5(PBMaxCount) As Label                 'ヘッダパネル内ラベル３（ＵＤ）
+    Public PHDLbl3(PBMaxCount) As Label                 'ヘッダパネル内ラベル３（●）
+    Public PHDLbl4(PBMaxCount) As Label                 'ヘッダパネル内ラベル４（ＣＫ）
+    Public PHDLbl5(PBMaxCount) As Label                 'ヘッダパネル内ラベル５（ＵＤ）
     Public PbMulti(PBMaxCount) As PictureBox            'イメージブックス情報
     Public Ptooltip(PBMaxCount) As ToolTip              'ツールチップ
     Public Ptimer(PBMaxCount) As Timer                  'サンプリングタイマ
@@ -257,9 +253,9 @@ Public Class FmMain
                     ' Minutes are turned into milliseconds: 5 becomes 5 * 60 * 1000 = 300000. A
                     ' value of 0 makes Timer.Interval throw, and any value above 35791 overflows
                     ' Integer.
-                    Ptimer(j).Interval = S_minsamplingkoko(j) * CMINSAMPLING * 1000
+                    Ptimer(j).Interval = S_minsamplingkoko(j) * 60 * 1000
                 Else
-                    Ptimer(j).Interval = minsampling * CMINSAMPLING * 1000
+                    Ptimer(j).Interval = minsampling * 60 * 1000
                 End If
                 Ptimer(j).Enabled = True
                 S_SamplingStart(j) = True
@@ -673,7 +669,7 @@ Public Class FmMain
             AddHandler Ptimer(i).Tick, AddressOf TmSampling_Tick
             ' While auto-updating, the new cell's timer runs on at the cell's interval.
             If P_Sampling Then
-                Ptimer(i).Interval = IIf(S_samplingkoko(i), S_minsamplingkoko(i), minsampling) * CMINSAMPLING * 1000
+                Ptimer(i).Interval = IIf(S_samplingkoko(i), S_minsamplingkoko(i), minsampling) * 60 * 1000
                 Ptimer(i).Enabled = True
             End If
             Ptooltip(i) = New ToolTip                               'ツールチップの作成
@@ -866,7 +862,7 @@ Public Class FmMain
             savepath = savecommon + "\" + dirs(idx) + "\" + dirs(idx) + "_" + dtt.ToString("yyyyMMddHHmmss") + "." + imgformat.ToLower
             ' The format name is matched exactly, case included. Any other value writes no image,
             ' but the HTML below is still written.
-            If imgformat = CIMGFORMAT Then
+            If imgformat = "PNG" Then
                 savebmp.Save(savepath, System.Drawing.Imaging.ImageFormat.Png)
             ElseIf imgformat = "BMP" Then
                 savebmp.Save(savepath, System.Drawing.Imaging.ImageFormat.Bmp)
@@ -1388,9 +1384,9 @@ Public Class FmMain
                     ' at the interval.
                     TmSampling_Tick(Ptimer(i), e)
                     If S_samplingkoko(i) Then
-                        Ptimer(i).Interval = S_minsamplingkoko(i) * 1000 * CMINSAMPLING
+                        Ptimer(i).Interval = S_minsamplingkoko(i) * 1000 * 60
                     Else
-                        Ptimer(i).Interval = minsampling * CMINSAMPLING * 1000
+                        Ptimer(i).Interval = minsampling * 60 * 1000
                     End If
                     Ptimer(i).Enabled = True
                     S_SamplingStart(i) = True
@@ -1542,9 +1538,9 @@ Public Class FmMain
                 Ptimer(i).Tag = i.ToString
                 TmSampling_Tick(Ptimer(i), e)
                 If FrmImgSetting.CbUpdate.Checked Then
-                    Ptimer(i).Interval = S_minsamplingkoko(i) * 1000 * CMINSAMPLING
+                    Ptimer(i).Interval = S_minsamplingkoko(i) * 1000 * 60
                 Else
-                    Ptimer(i).Interval = minsampling * CMINSAMPLING * 1000
+                    Ptimer(i).Interval = minsampling * 60 * 1000
                 End If
                 Ptimer(i).Enabled = True
                 S_SamplingStart(i) = True
