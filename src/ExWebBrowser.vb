@@ -4,7 +4,7 @@ Class ExWebBrowser
     Inherits System.Windows.Forms.WebBrowser
 
     ''' <summary>
-    ''' Values follow the OLE DVASPECT constants; only DVASPECT_CONTENT is passed to OleDraw here.
+    ''' Values follow the OLE DVASPECT constants; only DVASPECT_CONTENT is used here.
     ''' </summary>
     Public Enum DVASPECT
         DVASPECT_CONTENT = 1
@@ -109,7 +109,6 @@ Class ExWebBrowser
             gm.SmoothingMode = SmoothingMode.HighQuality
             gm.PixelOffsetMode = PixelOffsetMode.HighQuality
             gm.InterpolationMode = InterpolationMode.HighQualityBicubic
-            Dim dstRect As New Rectangle(0, 0, 800, 768)
             gm.DrawImage(bmp, 0, 0, Bitmap.Width, Bitmap.Height)
 
         Finally
@@ -136,14 +135,13 @@ Class ExWebBrowser
             Dim dRect As New Rectangle(cPos, sd.Document.Body.ScrollRectangle.Size)
             Dim oo As IOleObject = sd.Document.DomDocument
             Dim l As New Size()
-            ' Aspect 1 is DVASPECT_CONTENT; the current extent is saved so it can be put back
-            ' after drawing.
-            oo.GetExtent(1, l)
+            ' The current extent is saved so it can be put back after drawing.
+            oo.GetExtent(DVASPECT.DVASPECT_CONTENT, l)
             ' SetExtent takes HIMETRIC units, while the scroll size is in pixels.
             Dim s As Size = convertPixelToHIMETRIC(dRect.Size, hdcDraw)
-            oo.SetExtent(1, s)
+            oo.SetExtent(DVASPECT.DVASPECT_CONTENT, s)
             OleDraw(pIUnknown, DVASPECT.DVASPECT_CONTENT, hdcDraw, New Rectangle(0, 0, bmp.Width, bmp.Height))
-            oo.SetExtent(1, l)
+            oo.SetExtent(DVASPECT.DVASPECT_CONTENT, l)
         Catch ex As Exception
 
         Finally

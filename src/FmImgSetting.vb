@@ -63,8 +63,8 @@ Public Class FmImgSetting
             TbCWidth.ReadOnly = True
             TbCHeight.ReadOnly = True
 
-            TbCWidth.Text = 800
-            TbCHeight.Text = 768
+            TbCWidth.Text = FmMain.CWBWIDTH
+            TbCHeight.Text = FmMain.CWBHEIGHT
 
         ElseIf RbCapMobile.Checked = True Then
             LblCapWidth.Enabled = False
@@ -77,8 +77,8 @@ Public Class FmImgSetting
             TbCWidth.ReadOnly = True
             TbCHeight.ReadOnly = True
 
-            TbCWidth.Text = 256
-            TbCHeight.Text = 246
+            TbCWidth.Text = FmMain.CWMBWIDTH
+            TbCHeight.Text = FmMain.CWMBHEIGHT
         ElseIf RbCapOther.Checked = True Then
             ' A custom size starts from whichever preset numbers were last shown.
             LblCapWidth.Enabled = True
