@@ -269,33 +269,16 @@ Public Class FmMain
         Dim i As Integer
 
         Dim ww As Double
-        Dim wh As Double
         Dim ratio As Double
         Dim blankw As Double
         Dim blankh As Double
 
-        Dim e_url As Boolean
-        Dim z1 As Double
-        Dim z2 As Double
-
-        Dim blankleft As Integer
-        Dim blanktop As Integer
-
         Dim sc1, sc2, sc3, sc4, sc5, sc6, sc7 As StringCollection
-        Dim s As String
-
-        Dim vss As Integer
-        Dim vsw As Integer
-        Dim savesize As Size
-
-        Dim renderimg2 As Bitmap
 
         Dim p_sw As New Sw
 
         Dim headerheight As Integer = 0
 
-        blankleft = 0
-        blanktop = 0
         blankw = 0
         blankh = 0
 
@@ -573,10 +556,6 @@ Public Class FmMain
             WbMain(i) = New ExWebBrowser()
             WbMain(i).ScrollBarsEnabled = False
             WbMain(i).Size = New System.Drawing.Size(S_capsize_width(i), S_capsize_height(i))
-            If i < urls.Length Then
-                If Not IsNothing(urls(i)) Then
-                End If
-            End If
             ' DocumentCompleted finds its cell through this Tag.
             WbMain(i).Tag = i
 
@@ -768,8 +747,7 @@ Public Class FmMain
                 Dim dobj As New System.Windows.Forms.DataObject( _
                             System.Windows.Forms.DataFormats.FileDrop, _
                             URLstr)
-                Dim dde As System.Windows.Forms.DragDropEffects = _
-                    PbMulti(idx).DoDragDrop(dobj, _
+                PbMulti(idx).DoDragDrop(dobj, _
                     System.Windows.Forms.DragDropEffects.Copy)
                 P_Drag_Start = False
             End If
@@ -783,11 +761,6 @@ Public Class FmMain
         CMSImage.Tag = idx  'タグを保存（コンテキストメニュー用）
         If e.Button = System.Windows.Forms.MouseButtons.Left Then
             If urls(idx) = "" Then Exit Sub
-            Dim URLstr(0) As String
-            URLstr(0) = urls(idx)
-            Dim dobj As New System.Windows.Forms.DataObject( _
-                        System.Windows.Forms.DataFormats.FileDrop, _
-                        URLstr)
             ' The left button only arms the drag here. The drag itself starts on the first mouse
             ' move with the button still down.
             P_Drag_Start = True
@@ -821,7 +794,7 @@ Public Class FmMain
 
         ' Each frame raises its own completion. Only the completion for the browser's own URL goes
         ' on to capture.
-        If e.Url <> CType(sender, System.Windows.Forms.WebBrowser).Url Then
+        If e.Url <> wb.Url Then
             PHDLbl3(idx).Text = ""
             captureBmp.Dispose()
             Exit Sub
@@ -1038,24 +1011,16 @@ Public Class FmMain
     End Sub
 
     Private Sub FmMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
-        Dim i As Integer
-
-        Dim blankleft As Integer = 0
-        Dim blanktop As Integer = 0
         Dim blankw As Integer = 0
         Dim blankh As Integer = 0
 
-        Dim ii As Integer
-        Dim jj As Integer
         Dim xx As Integer = 0
         Dim yy As Integer = 0
-        Dim savesize As Size
 
         Dim headerheight As Integer = 0
         Dim j As Integer
 
         Dim ww As Double
-        Dim wh As Double
         Dim ratio As Double
 
         ' An unchanged size since ResizeBegin means the window was only moved, so no relayout is
@@ -1151,9 +1116,6 @@ Public Class FmMain
     End Sub
 
     Private Sub ReDraw()
-        Dim i As Integer
-        Dim j As Integer
-
         If IsNothing(WbMain(0)) Then Exit Sub
         FmMain_ResizeEnd(Nothing, Nothing)
         Application.DoEvents()
@@ -1211,7 +1173,6 @@ Public Class FmMain
     Private Sub PbMulti_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
         Dim i As Integer
         Dim str As String
-        Dim ms As System.IO.MemoryStream
 
         Dim urlover As Boolean = True
         str = ""
@@ -1449,7 +1410,6 @@ Public Class FmMain
 
     Private Sub 再表示ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 再表示ToolStripMenuItem.Click
         Dim i As Integer
-        Dim savesize As Size
 
         ' MouseDown and MouseMove store the cell index in CMSImage.Tag, so menu commands know
         ' which cell was clicked.
@@ -1481,7 +1441,6 @@ Public Class FmMain
 
     Private Sub 設定SToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 設定SToolStripMenuItem.Click
         Dim i As Integer
-        Dim savesize As Size
         Dim tempurl As String
 
         i = CType(CType(sender, ToolStripMenuItem).Owner.Tag.ToString, Integer)
@@ -1530,7 +1489,6 @@ Public Class FmMain
         FrmImgSetting.TbCHeight.Text = S_capsize_height(i).ToString
         FrmImgSetting.Tag = i
 
-        Dim smpstr As String = ""
         Dim OldPcMobile As Integer
         If FrmImgSetting.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             If FrmImgSetting.CbUpdate.Checked Then S_minsamplingkoko(i) = CType(FrmImgSetting.TBSec.Text, Integer)
@@ -1637,7 +1595,6 @@ Public Class FmMain
                     PHDLbl3(i).Text = "●"                           'テキストを表示
                 End If
                 Dim s As Graphics
-                Dim p As Pen
                 ' The picture box is blanked only until it next repaints or receives a new
                 ' capture.
                 s = PbMulti(i).CreateGraphics
@@ -1913,14 +1870,14 @@ Public Class FmMain
 
     Private Sub 目次CToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 目次CToolStripMenuItem.Click
         Try
-            Dim amesu As String = System.Windows.Forms.Application.StartupPath
+            Dim startuppath As String = System.Windows.Forms.Application.StartupPath
             ' Editions 2 and above share the third guide.
             If P_Edition = 0 Then
-                System.Diagnostics.Process.Start(amesu & "\PsinP使い方ガイド0.pdf")
+                System.Diagnostics.Process.Start(startuppath & "\PsinP使い方ガイド0.pdf")
             ElseIf P_Edition = 1 Then
-                System.Diagnostics.Process.Start(amesu & "\PsinP使い方ガイド1.pdf")
+                System.Diagnostics.Process.Start(startuppath & "\PsinP使い方ガイド1.pdf")
             Else
-                System.Diagnostics.Process.Start(amesu & "\PsinP使い方ガイド2.pdf")
+                System.Diagnostics.Process.Start(startuppath & "\PsinP使い方ガイド2.pdf")
             End If
         Catch ex As Exception
             MessageBox.Show("Adobe Readerがインストールされていないか、マニュアルがみつかりません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Question)
