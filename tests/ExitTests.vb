@@ -1,5 +1,5 @@
 ''' <summary>
-''' J20 and J21: closing ends the process, so each start runs in a child process under one HOME.
+''' 初期化 and 終了: closing ends the process, so each start runs in a child process under one HOME.
 ''' </summary>
 Public Class ExitTests
     ''' <summary>Child: a 2 x 3 grid through プロパティ, a cell's settings and the frame, then 終了.</summary>

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>The jobs of the main window (J05, J09 to J11, J13, J16 to J18, the cells' hover, J23, J25, J27, J28).</summary>
+''' <summary>The jobs of the main window: its menus, the cells and their dialogs, the header clock.</summary>
 Public Class MainWindowTests
     Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
@@ -231,7 +231,7 @@ Public Class MainWindowTests
             End Sub)
     End Sub
 
-    ''' <summary>J23 in the trial, J25 and J27: the dialogs of the ヘルプ menu.</summary>
+    ''' <summary>The dialogs of the ヘルプ menu, in the trial.</summary>
     <Fact>
     Public Sub HelpMenuDialogs()
         Dim f As FmMain = Start()
@@ -253,7 +253,7 @@ Public Class MainWindowTests
         Assert.Equal({"False False", "バージョン情報 VellaLix|VellaLix|バージョン 1.0.0.0|FP"}, seen)
     End Sub
 
-    ''' <summary>J05's rule: a snapshot counts as a change unless its HTML equals the one before.</summary>
+    ''' <summary>The snapshot rule: a snapshot counts as a change unless its HTML equals the one before.</summary>
     <Fact>
     Public Sub LastDocumentComparesTheNewestTwoSnapshots()
         Dim f As FmMain = Start()

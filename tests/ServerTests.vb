@@ -1,5 +1,5 @@
 ''' <summary>
-''' J06 to J08: FTP upload and mail on change through the program's own code, against Debian's
+''' FTP upload, ModFtp's calls and mail on change through the program's own code, against Debian's
 ''' pyftpdlib and aiosmtpd on 127.0.0.1.
 ''' </summary>
 Public Class ServerTests

@@ -1,4 +1,4 @@
-''' <summary>J12: the properties dialog FmSetting, opened from FmMain's 設定 → プロパティ.</summary>
+''' <summary>The properties dialog FmSetting, opened from FmMain's 設定 → プロパティ.</summary>
 Public Class SettingTests
     Private Shared Sub OpenSetting(ByVal f As FmMain, ByVal act As Action(Of FmSetting))
         Answer("FmSetting", Sub(s) act(s))

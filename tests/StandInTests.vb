@@ -1,6 +1,7 @@
 ''' <summary>
-''' J03, J14 and J15 against the stand-ins of stubs/, in a child process whose output the test
-''' reads: what IEXPLORE.EXE and EXPLORER.EXE print, and the news line.
+''' The news line, ブラウザで起動 and イメージ保存先を表示 against the stand-ins of stubs/, in a
+''' child process whose output the test reads: what IEXPLORE.EXE and EXPLORER.EXE print, and the
+''' news line.
 ''' </summary>
 Public Class StandInTests
     ''' <summary>

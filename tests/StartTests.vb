@@ -1,4 +1,4 @@
-''' <summary>J01 and J02: the start of the program for a new user.</summary>
+''' <summary>The start of the program and the trial notice for a new user.</summary>
 Public Class StartTests
     <Fact>
     Public Sub NewUserGetsTheDefaultGridInTheTrial()
