@@ -24,7 +24,7 @@ Class ExWebBrowser
         HORZSIZE = 4        '   Horizontal size in millimeters 
         VERTSIZE = 6        '   Vertical size in millimeters 
         HORZRES = 8        '   Horizontal width in pixels 
-        VERTRES = 10        '   Vertical width in pixels 
+        VERTRES = 10        '   Vertical height in pixels 
         BITSPIXEL = 12        '   Number of bits per pixel 
         PLANES = 14        '   Number of planes 
         NUMBRUSHES = 16        '   Number of brushes the device has 
@@ -60,8 +60,8 @@ Class ExWebBrowser
         ' Display driver specific 
 
         VREFRESH = 116        '   Current vertical refresh rate of the display device (for displays only) in Hz 
-        DESKTOPVERTRES = 117        '   Horizontal width of entire desktop in pixels 
-        DESKTOPHORZRES = 118        '   Vertical height of entire desktop in pixels 
+        DESKTOPVERTRES = 117        '   Vertical height of entire desktop in pixels 
+        DESKTOPHORZRES = 118        '   Horizontal width of entire desktop in pixels 
         BLTALIGNMENT = 119        '   Preferred blt alignment 
         SHADEBLENDCAPS = 120
         COLORMGMTCAPS = 121
